@@ -67,13 +67,13 @@ Public Class FormMain
             'Time Zone Info
             If My.Settings.FormMain_TimeZoneInfoSuperior.Length > 0 Then
                 ' An empty saved string keeps TimeZoneInfo.Local. A string that
-                ' FromSerializedString cannot parse throws into the general Catch below, after the
+                ' ZonaHorariaSerializada cannot read throws into the general Catch below, after the
                 ' colours above have already been applied.
-                _timeZoneInfoSuperior = TimeZoneInfo.FromSerializedString(My.Settings.FormMain_TimeZoneInfoSuperior)
+                _timeZoneInfoSuperior = ZonaHorariaSerializada.FromSerializedString(My.Settings.FormMain_TimeZoneInfoSuperior)
             End If
 
             If My.Settings.FormMain_TimeZoneInfoInferior.Length > 0 Then
-                _timeZoneInfoInferior = TimeZoneInfo.FromSerializedString(My.Settings.FormMain_TimeZoneInfoInferior)
+                _timeZoneInfoInferior = ZonaHorariaSerializada.FromSerializedString(My.Settings.FormMain_TimeZoneInfoInferior)
             End If
 
         Catch excepcionConfig As System.Configuration.ConfigurationException
@@ -116,7 +116,7 @@ Public Class FormMain
 
             'Time Zone Info
             My.Settings.FormMain_TimeZoneInfoSuperior = _timeZoneInfoSuperior.ToSerializedString
-            ' These strings are read back with TimeZoneInfo.FromSerializedString in
+            ' These strings are read back with ZonaHorariaSerializada.FromSerializedString in
             ' CargaDatosDeSettings, so both sides must keep using the serialized form.
             My.Settings.FormMain_TimeZoneInfoInferior = _timeZoneInfoInferior.ToSerializedString
 
