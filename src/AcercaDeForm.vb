@@ -77,7 +77,7 @@ Friend Class AcercaDeForm
         If My.Computer.Network.IsAvailable Then
             Dim s As New System.Text.StringBuilder
             s.AppendFormat("mailto:soporte@ejemplo.example?subject={0}", asunto)
-            System.Diagnostics.Process.Start(s.ToString)
+            Util.Variado.LanzarLink.DobleClick(s.ToString)
         Else
             System.Windows.Forms.MessageBox.Show(asunto, "Problema - No hay conexión con Internet", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly)
         End If

@@ -44,8 +44,14 @@ Friend NotInheritable Class LanzarLink
             Dim ArgumentoAcceso As String
             ArgumentoAcceso = Nothing
             ' Process.Start uses the shell here, so web links, mailto links, documents and folders
-            ' open with their associated program.
-            Diagnostics.Process.Start(RecursoALanzar, ArgumentoAcceso)
+            ' open with their associated program. On Linux (only Mono runs this program there) that
+            ' shell launch fails for anything that is not a program, so the address is handed to
+            ' xdg-open, the desktop's link handler.
+            If Runtime.InteropServices.RuntimeInformation.IsOSPlatform(Runtime.InteropServices.OSPlatform.Linux) Then
+                Diagnostics.Process.Start("xdg-open", """" & RecursoALanzar & """")
+            Else
+                Diagnostics.Process.Start(RecursoALanzar, ArgumentoAcceso)
+            End If
         Catch ex As Exception
             Using works As New IO.StringWriter(System.Globalization.CultureInfo.CurrentCulture)
                 works.WriteLine("ERROR EN: >" & _
