@@ -214,12 +214,12 @@ Public Class UnMensaje
     ''' <remarks></remarks>
     Public Overrides Function ToString() As String
         ' Trailing line breaks are removed from the stored text itself, not only from the output,
-        ' so later calls see the trimmed text. Each pass removes two characters, one CRLF: "abc"
-        ' followed by two CRLFs becomes "abc".
+        ' so later calls see the trimmed text. Each pass removes one Environment.NewLine: "abc"
+        ' followed by two line breaks becomes "abc".
         Using miMensaje As StringWriter = New StringWriter(CultureInfo.CurrentCulture)
             ' Antes de redactar el Mensaje quita los últimos Retornos de Carro, si ubiera
             While Me.Mensaje.Length > 1 AndAlso Me.Mensaje.EndsWith(Environment.NewLine, StringComparison.CurrentCulture)
-                Me._MensajeTexto.Remove(Me._MensajeTexto.Length - 2, 2)
+                Me._MensajeTexto.Remove(Me._MensajeTexto.Length - Environment.NewLine.Length, Environment.NewLine.Length)
             End While
             ' Pone el mensaje al final, si HAY ALGO QUE PONER
             If Me.Mensaje.Length > 0 Then
@@ -270,7 +270,7 @@ Public Class UnMensaje
         Using miMensaje As StringWriter = New StringWriter(CultureInfo.CurrentCulture)
             ' Antes de redactar el Mensaje quita los últimos Retornos de Carro, si ubiera
             While Me.Mensaje.Length > 1 AndAlso Me.Mensaje.EndsWith(Environment.NewLine, StringComparison.CurrentCulture)
-                Me._MensajeTexto.Remove(Me._MensajeTexto.Length - 2, 2)
+                Me._MensajeTexto.Remove(Me._MensajeTexto.Length - Environment.NewLine.Length, Environment.NewLine.Length)
             End While
             ' Pone el mensaje al final, si HAY ALGO QUE PONER
             If Me.Mensaje.Length > 0 Then
@@ -301,7 +301,7 @@ Public Class UnMensaje
         Using miMensaje As StringWriter = New StringWriter(CultureInfo.CurrentCulture)
             ' Antes de redactar el Mensaje quita los últimos Retornos de Carro, si ubiera
             While Me.Mensaje.Length > 1 AndAlso Me.Mensaje.EndsWith(Environment.NewLine, StringComparison.CurrentCulture)
-                Me._MensajeTexto.Remove(Me._MensajeTexto.Length - 2, 2)
+                Me._MensajeTexto.Remove(Me._MensajeTexto.Length - Environment.NewLine.Length, Environment.NewLine.Length)
             End While
             ' Pone el mensaje al final, si HAY ALGO QUE PONER
             If Me.Mensaje.Length > 0 Then
@@ -333,7 +333,7 @@ Public Class UnMensaje
         Using miMensaje As StringWriter = New StringWriter(CultureInfo.CurrentCulture)
             ' Antes de redactar el Mensaje quita los últimos Retornos de Carro, si ubiera
             While Me.Mensaje.Length > 1 AndAlso Me.Mensaje.EndsWith(Environment.NewLine, StringComparison.CurrentCulture)
-                Me._MensajeTexto.Remove(Me._MensajeTexto.Length - 2, 2)
+                Me._MensajeTexto.Remove(Me._MensajeTexto.Length - Environment.NewLine.Length, Environment.NewLine.Length)
             End While
             ' Pone el mensaje al final, si HAY ALGO QUE PONER
             If Me.Mensaje.Length > 0 Then
