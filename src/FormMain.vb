@@ -5,6 +5,7 @@ Public Class FormMain
     Dim _timeZoneInfoInferior As TimeZoneInfo = TimeZoneInfo.Local
     Dim objWrapperTimeZoneInfoSuperior As WrapperZonaHoraria = Nothing
     Dim objWrapperTimeZoneInfoInferior As WrapperZonaHoraria = Nothing
+    Dim _restaurando As Boolean = False
 
 #Region "FORMULARIO"
     ' Carga del Formulario
@@ -434,16 +435,19 @@ Public Class FormMain
     Private Sub RestaurarForm()
         ' Elimina el Icono del Tray y rstaura el formulario
         Me.NotifyIcon1.Visible = False
-        ' Show comes before the state change. Going to Normal raises Resize, and ResizeForm does
-        ' nothing for a non-minimized state.
+        ' Show comes before the state change. Under Mono, Show raises Resize while the form still
+        ' reports Minimized, so _restaurando keeps ResizeForm from hiding it again. Going to Normal
+        ' raises Resize, and ResizeForm does nothing for a non-minimized state.
+        _restaurando = True
         Me.Show()
+        _restaurando = False
         Me.WindowState = FormWindowState.Normal
     End Sub
 
     Private Sub ResizeForm()
         ' Every way of minimizing, including the title-bar button, comes through here, so a
         ' minimized form is always hidden with only the tray icon left.
-        If Me.WindowState = FormWindowState.Minimized Then
+        If Me.WindowState = FormWindowState.Minimized AndAlso Not _restaurando Then
             ' Muestra el Icono en el Tray y Oculta el formulario cuando es Minimizado
             Me.NotifyIcon1.Visible = True
             ' 3000 is the balloon timeout in milliseconds. The balloon is shown on every minimize.
