@@ -49,6 +49,31 @@ Public Class LogTests
     End Sub
 
     <Fact>
+    Public Sub J17_VariosHilosEnElLimiteRotanElLogUnaSolaVez()
+        Dim anterior As New String("x"c, 204801)
+        For vuelta = 1 To 20
+            File.WriteAllText(FicheroLog(), anterior & Environment.NewLine)
+            Dim salida As New Threading.Barrier(4)
+            Dim fallos As New Concurrent.ConcurrentBag(Of Exception)
+            Dim hilos = Enumerable.Range(1, 4).Select(Function(n) New Threading.Thread(
+                Sub()
+                    salida.SignalAndWait()
+                    Try
+                        Log.Write(PROGRAMA, "1.0", "hilo " & n)
+                    Catch ex As Exception
+                        fallos.Add(ex)
+                    End Try
+                End Sub)).ToList()
+            hilos.ForEach(Sub(h) h.Start())
+            hilos.ForEach(Sub(h) h.Join())
+
+            Assert.Empty(fallos)
+            Assert.Equal(4, File.ReadAllLines(FicheroLog()).Length)
+            Assert.Equal(anterior, File.ReadAllLines(Path.ChangeExtension(FicheroLog(), "bak")).Last())
+        Next
+    End Sub
+
+    <Fact>
     Public Sub J17_TrasNoventaDiasSinUsoElLogPasaAlBak()
         File.WriteAllText(FicheroLog(), "viejo" & Environment.NewLine)
         File.SetLastAccessTime(FicheroLog(), DateTime.Now.AddDays(-100))

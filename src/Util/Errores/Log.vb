@@ -297,6 +297,13 @@ Namespace Util.Errores
                     OrElse DiasSinMovimientos >= DiasMaxInactividadFichero Then
                         'Puedo liberarlo porque a partir de este punto ya no hago más que escrituras.
                         _RW1.UpgradeToWriterLock(-1) 'El valor de -1 en los appLock especifica que esperará indefinidamente
+                        ' The upgrade lets go of the reader lock, so another thread may have rotated
+                        ' the file meanwhile: size and age are read again under the writer lock.
+                        Fic.Refresh()
+                        If Not Fic.Exists Then Return
+                        tamañoLog = Fic.Length
+                        DiasSinMovimientos = CLng((System.DateTime.Now - Fic.LastAccessTime).TotalDays)
+                        If tamañoLog < tamañoLimite AndAlso DiasSinMovimientos < DiasMaxInactividadFichero Then Return
                         'ProcesoMantenimiento
                         'Proceso
                         '   * Realizar una copia del log con la extensión bak
