@@ -35,8 +35,8 @@ Public Class LogTests
     End Sub
 
     <Fact>
-    Public Sub J17_PasadosLos200KBElLogPasaAlBakConCabeceraYElMensajeEmpiezaOtro()
-        Dim anterior As New String("x"c, 204801)
+    Public Sub J17_AlLlegarALos200KBElLogPasaAlBakConCabeceraYElMensajeEmpiezaOtro()
+        Dim anterior As New String("x"c, 204800 - Environment.NewLine.Length)
         File.WriteAllText(FicheroLog(), anterior & Environment.NewLine)
 
         Log.Write(PROGRAMA, "1.0", "nuevo")
@@ -76,7 +76,7 @@ Public Class LogTests
     <Fact>
     Public Sub J17_TrasNoventaDiasSinUsoElLogPasaAlBak()
         File.WriteAllText(FicheroLog(), "viejo" & Environment.NewLine)
-        File.SetLastAccessTime(FicheroLog(), DateTime.Now.AddDays(-100))
+        File.SetLastWriteTime(FicheroLog(), DateTime.Now.AddDays(-100))
 
         Dim log1 As New Log(PROGRAMA, "1.0")
         log1.Write("nuevo")

@@ -284,7 +284,7 @@ Namespace Util.Errores
                     ' header. Change both together.
                     Dim tamañoLimite As Long = Convert.ToInt64(204800) 'Peso del fichero, en bytes, que desencadena 
                     '                                                  'el proceso de mantenimiento.
-                    Dim fechaPrimerAcceso As DateTime = Fic.LastAccessTime
+                    Dim fechaPrimerAcceso As DateTime = Fic.LastWriteTime
                     Dim FechaHoy As DateTime = System.DateTime.Now
                     Dim diferenciaFechas = FechaHoy - fechaPrimerAcceso
                     ' CLng rounds to the nearest whole number instead of cutting off the fraction.
@@ -292,7 +292,7 @@ Namespace Util.Errores
                     Dim DiasSinMovimientos As Long = CLng(diferenciaFechas.TotalDays)
                     Const DiasMaxInactividadFichero As Integer = 90
                     ' Either condition alone starts a rotation. A small file that has not been
-                    ' accessed for 90 days is moved out just like a large one.
+                    ' written for 90 days is moved out just like a large one.
                     If tamañoLog >= tamañoLimite _
                     OrElse DiasSinMovimientos >= DiasMaxInactividadFichero Then
                         'Puedo liberarlo porque a partir de este punto ya no hago más que escrituras.
@@ -302,7 +302,7 @@ Namespace Util.Errores
                         Fic.Refresh()
                         If Not Fic.Exists Then Return
                         tamañoLog = Fic.Length
-                        DiasSinMovimientos = CLng((System.DateTime.Now - Fic.LastAccessTime).TotalDays)
+                        DiasSinMovimientos = CLng((System.DateTime.Now - Fic.LastWriteTime).TotalDays)
                         If tamañoLog < tamañoLimite AndAlso DiasSinMovimientos < DiasMaxInactividadFichero Then Return
                         'ProcesoMantenimiento
                         'Proceso
@@ -332,7 +332,7 @@ Namespace Util.Errores
                             sw2.WriteLine("; * Con fecha " _
                                            & DateTime.Now.ToUniversalTime.ToString(CultureInfo.CurrentCulture))
                             sw2.WriteLine("; * Se ha borrado del fichero LOG porque: ")
-                            If tamañoLog > tamañoLimite Then
+                            If tamañoLog >= tamañoLimite Then
                                 sw2.WriteLine(";Se ha superado el tamaño máximo del fichero")
                                 sw2.WriteLine("; * El tamaño máximo permitido es de [" _
                                          & CStr(200) _
