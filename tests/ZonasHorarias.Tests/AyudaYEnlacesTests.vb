@@ -44,6 +44,26 @@ Public Class AyudaYEnlacesTests
     End Sub
 
     <Fact>
+    Public Sub J12_MostarTextoToNavegadorPoneElTextoEnLaPaginaSinTomarloPorHtml()
+        Dim registro As String = NuevoRegistroDeEnlaces()
+        Dim pagina As String = Nothing
+        Dim reloj As New Timer With {.Interval = 100}
+        AddHandler reloj.Tick,
+            Sub()
+                Dim abiertos As String() = File.ReadAllLines(registro)
+                If abiertos.Length > 0 AndAlso File.Exists(abiertos(0)) Then
+                    reloj.Stop()
+                    pagina = File.ReadAllText(abiertos(0))
+                End If
+            End Sub
+        reloj.Start()
+
+        Assert.True(Global.ZonasHorarias.Util.Variado.LanzarLink.MostarTextoToNavegador("<b>a & b</b>"))
+
+        Assert.Contains("<pre>" & Environment.NewLine & "&lt;b&gt;a &amp; b&lt;/b&gt;" & Environment.NewLine & "</pre>", pagina)
+    End Sub
+
+    <Fact>
     Public Sub J13_ContenidosMuestraElTextoDeAyudaDeSusRecursosYCerrarLaCierra()
         Dim texto As String = Nothing
         Dim abierta As Boolean = True

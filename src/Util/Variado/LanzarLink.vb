@@ -336,7 +336,7 @@ Friend NotInheritable Class LanzarLink
             If unTexto Is Nothing Then
                 writer.WriteLine("Texto con valor Nothing")
             Else
-                writer.WriteLine(unTexto)
+                writer.WriteLine(System.Net.WebUtility.HtmlEncode(unTexto))
             End If
             writer.WriteLine("</pre>")
 
