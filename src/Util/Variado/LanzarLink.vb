@@ -29,9 +29,9 @@ Friend NotInheritable Class LanzarLink
             Exit Sub
         End If
 
-        ' This check comes before every launch, so even a local file or folder is refused when no
-        ' network is available. That includes the temporary page from MostarTextoToNavegador.
-        If My.Computer.Network.IsAvailable = False Then
+        ' Without a network only a local file or folder, such as the temporary page from
+        ' MostarTextoToNavegador, can still be opened; anything else is refused here.
+        If My.Computer.Network.IsAvailable = False AndAlso Not (File.Exists(RecursoALanzar) OrElse Directory.Exists(RecursoALanzar)) Then
             ' DefaultDesktopOnly shows the box on the active desktop without an owner form.
             MessageBox.Show("No he podido cargar la página", "Problema - No hay conexión con Internet", _
             MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, _
@@ -318,6 +318,7 @@ Friend NotInheritable Class LanzarLink
             ' it with the browser. For example, "tmp1A2B.tmp" becomes "tmp1A2B.html" in the same
             ' folder.
             vNombreFichero += ".html"  ' Cambio la extensión
+            File.Delete(vFichero) ' El .tmp vacío de GetTempFileName ya no hace falta
             vFichero = Path.Combine(vCarpeta, vNombreFichero)
 
 
@@ -391,7 +392,7 @@ Friend NotInheritable Class LanzarLink
         'Lanzo el navegador por defecto con un about:blank
         Try
             ' Unlike DobleClick, no network check comes before this launch.
-            Diagnostics.Process.Start("http://www.about.blank", Nothing)
+            Diagnostics.Process.Start("about:blank", Nothing)
         Catch ex As Exception
             Using works As New IO.StringWriter(System.Globalization.CultureInfo.CurrentCulture)
                 works.WriteLine("ERROR EN: >" & _
@@ -400,7 +401,7 @@ Friend NotInheritable Class LanzarLink
                          ">" & System.Reflection.MethodBase.GetCurrentMethod().Name)
                 works.WriteLine("FECHA (UTC)  : " & System.DateTime.Now.ToUniversalTime.ToString(CultureInfo.CurrentCulture))
                 works.WriteLine("DESCRIPCION  : ")
-                works.WriteLine("Problemas al cargar la página http://www.about.blank")
+                works.WriteLine("Problemas al cargar la página about:blank")
                 works.WriteLine("MENSAJE DEL SISTEMA : ")
                 works.WriteLine(ex.Message)
                 works.Flush()
