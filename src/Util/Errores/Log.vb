@@ -282,11 +282,11 @@ Namespace Util.Errores
                     Dim tamañoLog As Long = Fic.Length
                     ' 204800 bytes is 200 × 1024, which matches the "200 Kb" printed in the backup
                     ' header. Change both together.
-                    Dim tamañoLimite As Long = Convert.ToInt64(204800) 'Peso del fichero, en bytes, que desencadena 
+                    Dim tamañoLimite As Long = 204800 'Peso del fichero, en bytes, que desencadena 
                     '                                                  'el proceso de mantenimiento.
-                    Dim fechaPrimerAcceso As DateTime = Fic.LastWriteTime
+                    Dim fechaUltimaEscritura As DateTime = Fic.LastWriteTime
                     Dim FechaHoy As DateTime = System.DateTime.Now
-                    Dim diferenciaFechas = FechaHoy - fechaPrimerAcceso
+                    Dim diferenciaFechas = FechaHoy - fechaUltimaEscritura
                     ' CLng rounds to the nearest whole number instead of cutting off the fraction.
                     ' For example, 89.6 days becomes 90 and already meets the 90-day limit.
                     Dim DiasSinMovimientos As Long = CLng(diferenciaFechas.TotalDays)
