@@ -373,7 +373,7 @@ Public Class UnMensaje
         ' "9:05:07" has 7 characters and becomes "09:05:07". Only an exact length of 7 is padded;
         ' longer time texts, such as those with AM/PM, stay as they are.
         Dim ahora As DateTime = DateTime.Now
-        Dim horaMinutosSegundos As String = ahora.ToLongTimeString().ToString(CultureInfo.CurrentCulture)
+        Dim horaMinutosSegundos As String = ahora.ToLongTimeString()
         ' Las horas de 1 a 9 son 7 caracteres, de 10 a 12 son 8 caracteres
         ' Por ello, pongo el cero fijo, para que en Excel, siempre la longitud sea de 8 caracteres, 
         ' y aplique un correcto ordenamiento
@@ -381,7 +381,7 @@ Public Class UnMensaje
             horaMinutosSegundos = "0" & horaMinutosSegundos
         End If
 
-        Me._Fecha = ahora.ToShortDateString.ToString(CultureInfo.CurrentCulture) & " " & horaMinutosSegundos
+        Me._Fecha = ahora.ToShortDateString & " " & horaMinutosSegundos
         Me._Usuario = System.Windows.Forms.SystemInformation.UserName
         Me._Maquina = System.Windows.Forms.SystemInformation.ComputerName
     End Sub
