@@ -21,9 +21,7 @@ Public Class EligeZonaHorariaDialog
         ' Binds the list only when it is empty, so a repeated Load keeps the existing binding.
         If Me.timeZoneList.Items.Count = 0 Then
             Me.timeZoneList.DataSource = WrapperZonaHoraria.ColeccionZonasHorarias
-            Dim zona As TimeZoneInfo
-            zona = TimeZoneInfo.Local
-            WrapperZonaHoraria.ListBoxSeleccionaZonaHoraria(timeZoneList, zona)
+            WrapperZonaHoraria.ListBoxSeleccionaZonaHoraria(timeZoneList, TimeZoneInfo.Local)
         End If
 
         ' A zone given through the property wins over the local one. This must run after binding,

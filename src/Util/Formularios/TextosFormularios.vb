@@ -175,8 +175,7 @@ Friend NotInheritable Class TextosFormularios
         Try
             numeroVersion = GetVersionAplicacion()
             proveedorDeFormato = CultureInfo.CurrentCulture
-            Dim numeroVesionCadena As String = String.Format(proveedorDeFormato, FORMATO_VERSON, numeroVersion.Major, numeroVersion.Minor, numeroVersion.Build, numeroVersion.Revision)
-            Return numeroVesionCadena
+            Return String.Format(proveedorDeFormato, FORMATO_VERSON, numeroVersion.Major, numeroVersion.Minor, numeroVersion.Build, numeroVersion.Revision)
 
         Catch lanzada As Exception
             My.Application.Log.WriteException(lanzada, TraceEventType.Warning, lanzada.Message)

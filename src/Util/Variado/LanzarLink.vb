@@ -41,8 +41,6 @@ Friend NotInheritable Class LanzarLink
 
 
         Try
-            Dim ArgumentoAcceso As String
-            ArgumentoAcceso = Nothing
             ' Process.Start uses the shell here, so web links, mailto links, documents and folders
             ' open with their associated program. On Linux (only Mono runs this program there) that
             ' shell launch fails for anything that is not a program, so the address is handed to
@@ -50,7 +48,7 @@ Friend NotInheritable Class LanzarLink
             If Runtime.InteropServices.RuntimeInformation.IsOSPlatform(Runtime.InteropServices.OSPlatform.Linux) Then
                 Diagnostics.Process.Start("xdg-open", """" & RecursoALanzar & """")
             Else
-                Diagnostics.Process.Start(RecursoALanzar, ArgumentoAcceso)
+                Diagnostics.Process.Start(RecursoALanzar, Nothing)
             End If
         Catch ex As Exception
             Using works As New IO.StringWriter(System.Globalization.CultureInfo.CurrentCulture)
