@@ -3,7 +3,7 @@ Friend Class AyudaContenidosForm
     ''' <summary>
     ''' Handles this form's Load; the help text comes from resources.
     ''' </summary>
-    Private Sub AcercaDeForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AyudaContenidosForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 

@@ -208,7 +208,7 @@ Public Class FormMain
 
             ' TopMost is switched off while the dialog is open and put back afterwards, so the
             ' dialog is not left underneath this form.
-            Dim sueltoSiempreVisible As Boolean = Me.TopMost ' Me Guardo la variable 'TopMost'. Uso esta variable para mantener por encima el formulario principal, si cuando se inicia el formulario tenia esa propiedad
+            Dim siempreVisibleGuardado As Boolean = Me.TopMost ' Me Guardo la variable 'TopMost'. Uso esta variable para mantener por encima el formulario principal, si cuando se inicia el formulario tenia esa propiedad
 
             'Hay que resolver un problema. Hay que hacer que el formulario 'EligeZonaHorariaDialog' no quede por debajo de 'Form1'. El nuevo formulario tendra la propiedad 'TopMost' igial al de 'Form1' 
             Me.TopMost = False 'Al poner a 'false' esta propiedad dejamos que el formulario quede por debajo de otras ventanas que no sean 'EligeZonaHorariaDialog' y 'Form1'. Hacemos esto para evitar un efecto "raro" cuando se cierra 'EligeZonaHorariaDialog', que se cierra y despues pasa otra vez a ser visible. Conseguimos eso cambiando la propiedad 'TopMost' de 'Form1'.
@@ -242,7 +242,7 @@ Public Class FormMain
             End If
 
             ' Restored on both the OK and the Cancel paths.
-            Me.TopMost = sueltoSiempreVisible
+            Me.TopMost = siempreVisibleGuardado
 
             Return nuevaZona
 
@@ -461,7 +461,7 @@ Public Class FormMain
         Me.NotifyIcon1.Visible = False
     End Sub
 
-    Private Sub FormMain_Resize(ObjectSender As Object, EventArgs As EventArgs) Handles Me.Resize
+    Private Sub FormMain_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         ResizeForm()
     End Sub
 
