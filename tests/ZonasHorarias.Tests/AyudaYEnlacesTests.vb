@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 
 ''' <summary>
-''' Música, el menú Ayuda y Acerca de (J12 a J16)
+''' Música, el menú Ayuda y Acerca de
 ''' </summary>
 Public Class AyudaYEnlacesTests
 
@@ -16,7 +16,7 @@ Public Class AyudaYEnlacesTests
     End Function
 
     <Fact>
-    Public Sub J12_MusicaYWikipediaDanSuDireccionAlManejadorDeEnlaces()
+    Public Sub MusicaYWikipediaDanSuDireccionAlManejadorDeEnlaces()
         Dim registro As String = NuevoRegistroDeEnlaces()
         Using f As FormMain = NuevoFormMain()
             f.CatStevensFatherAndSonToolStripMenuItem.PerformClick()
@@ -35,7 +35,7 @@ Public Class AyudaYEnlacesTests
     End Sub
 
     <Fact>
-    Public Sub J12_UnaDireccionVaciaNoAbreNada()
+    Public Sub UnaDireccionVaciaNoAbreNada()
         Dim registro As String = NuevoRegistroDeEnlaces()
         Global.ZonasHorarias.Util.Variado.LanzarLink.DobleClick(String.Empty)
         Global.ZonasHorarias.Util.Variado.LanzarLink.DobleClick(Nothing)
@@ -44,7 +44,7 @@ Public Class AyudaYEnlacesTests
     End Sub
 
     <Fact>
-    Public Sub J12_MostarTextoToNavegadorPoneElTextoEnLaPaginaSinTomarloPorHtml()
+    Public Sub MostarTextoToNavegadorPoneElTextoEnLaPaginaSinTomarloPorHtml()
         Dim registro As String = NuevoRegistroDeEnlaces()
         Dim pagina As String = Nothing
         Dim reloj As New Timer With {.Interval = 100}
@@ -64,7 +64,7 @@ Public Class AyudaYEnlacesTests
     End Sub
 
     <Fact>
-    Public Sub J13_ContenidosMuestraElTextoDeAyudaDeSusRecursosYCerrarLaCierra()
+    Public Sub ContenidosMuestraElTextoDeAyudaDeSusRecursosYCerrarLaCierra()
         Dim texto As String = Nothing
         Dim abierta As Boolean = True
         Using f As FormMain = NuevoFormMain()
@@ -84,7 +84,7 @@ Public Class AyudaYEnlacesTests
     End Sub
 
     <Fact>
-    Public Sub J14_SoporteTecnicoAbreLaPaginaDelAutor()
+    Public Sub SoporteTecnicoAbreLaPaginaDelAutor()
         Dim registro As String = NuevoRegistroDeEnlaces()
         Using f As FormMain = NuevoFormMain()
             f.SoporteTecnicoToolStripMenuItem.PerformClick()
@@ -94,7 +94,7 @@ Public Class AyudaYEnlacesTests
     End Sub
 
     <Fact>
-    Public Sub J15_InformarDeUnBugAbreUnCorreoConElTituloYLaVersion()
+    Public Sub InformarDeUnBugAbreUnCorreoConElTituloYLaVersion()
         Dim registro As String = NuevoRegistroDeEnlaces()
         Using f As FormMain = NuevoFormMain()
             f.InformrDeUnBugOMejoraToolStripMenuItem.PerformClick()
@@ -104,7 +104,7 @@ Public Class AyudaYEnlacesTests
     End Sub
 
     <Fact>
-    Public Sub J16_AcercaDeMuestraElProgramaYSuEnlaceInformaDeUnBug()
+    Public Sub AcercaDeMuestraElProgramaYSuEnlaceInformaDeUnBug()
         Dim registro As String = NuevoRegistroDeEnlaces()
         Dim vista As New Dictionary(Of String, String)
         Dim conImagenes As Boolean = False

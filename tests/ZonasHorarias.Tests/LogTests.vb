@@ -1,7 +1,7 @@
 Imports ZonasHorarias.Util.Errores
 
 ''' <summary>
-''' El fichero log del programa (J17). ApplicationData apunta a una carpeta temporal de la prueba.
+''' El fichero log del programa. ApplicationData apunta a una carpeta temporal de la prueba.
 ''' </summary>
 Public Class LogTests
     Implements IDisposable
@@ -24,7 +24,7 @@ Public Class LogTests
     End Function
 
     <Fact>
-    Public Sub J17_WriteCompartidoYDeInstanciaEscribenEnElLogDelProgramaYVersion()
+    Public Sub WriteCompartidoYDeInstanciaEscribenEnElLogDelProgramaYVersion()
         Log.Write(PROGRAMA, "1.0", "primero")
         Dim log1 As New Log(PROGRAMA, "1.0")
         log1.Write("segundo")
@@ -35,7 +35,7 @@ Public Class LogTests
     End Sub
 
     <Fact>
-    Public Sub J17_AlLlegarALos200KBElLogPasaAlBakConCabeceraYElMensajeEmpiezaOtro()
+    Public Sub AlLlegarALos200KBElLogPasaAlBakConCabeceraYElMensajeEmpiezaOtro()
         Dim anterior As New String("x"c, 204800 - Environment.NewLine.Length)
         File.WriteAllText(FicheroLog(), anterior & Environment.NewLine)
 
@@ -49,7 +49,7 @@ Public Class LogTests
     End Sub
 
     <Fact>
-    Public Sub J17_VariosHilosEnElLimiteRotanElLogUnaSolaVez()
+    Public Sub VariosHilosEnElLimiteRotanElLogUnaSolaVez()
         Dim anterior As New String("x"c, 204801)
         For vuelta = 1 To 20
             File.WriteAllText(FicheroLog(), anterior & Environment.NewLine)
@@ -74,7 +74,7 @@ Public Class LogTests
     End Sub
 
     <Fact>
-    Public Sub J17_TrasNoventaDiasSinUsoElLogPasaAlBak()
+    Public Sub TrasNoventaDiasSinUsoElLogPasaAlBak()
         File.WriteAllText(FicheroLog(), "viejo" & Environment.NewLine)
         File.SetLastWriteTime(FicheroLog(), DateTime.Now.AddDays(-100))
 
@@ -89,7 +89,7 @@ Public Class LogTests
     End Sub
 
     <Fact>
-    Public Sub J17_RechazaRutaVaciaRutaSinNombreDePrograma_YVersionVacia()
+    Public Sub RechazaRutaVaciaRutaSinNombreDePrograma_YVersionVacia()
         Assert.Throws(Of ArgumentNullException)(Sub() Log.Write("", "1.0", "m"))
         Assert.Throws(Of ArgumentException)(Sub() Log.Write("/opt/app/", "1.0", "m"))
         Assert.Throws(Of ArgumentNullException)(Sub() Log.Write(PROGRAMA, "", "m"))
@@ -97,7 +97,7 @@ Public Class LogTests
     End Sub
 
     <Fact>
-    Public Sub J17_UnMensajeVacioNoEscribeNada()
+    Public Sub UnMensajeVacioNoEscribeNada()
         Log.Write(PROGRAMA, "1.0", String.Empty)
         Assert.False(Directory.Exists(_carpeta))
 

@@ -1,7 +1,7 @@
 Imports ZonasHorarias.Util.Errores
 
 ''' <summary>
-''' Los mensajes para el log (J18)
+''' Los mensajes para el log
 ''' </summary>
 Public Class UnMensajeTests
 
@@ -12,7 +12,7 @@ Public Class UnMensajeTests
     End Function
 
     <Fact>
-    Public Sub J18_ToStringDaFechaUsuarioMaquinaCodigoEventoYElTextoEntero()
+    Public Sub ToStringDaFechaUsuarioMaquinaCodigoEventoYElTextoEntero()
         Using m As New UnMensaje()
             m.WriteLine("abc")
 
@@ -23,7 +23,7 @@ Public Class UnMensajeTests
     End Sub
 
     <Fact>
-    Public Sub J18_LosOtrosFormatosQuitanLosSaltosFinalesYOrdenanSusCampos()
+    Public Sub LosOtrosFormatosQuitanLosSaltosFinalesYOrdenanSusCampos()
         Using m As New UnMensaje()
             m.WriteLine("abc", TraceEventType.Error)
             m.WriteLine()
@@ -36,7 +36,7 @@ Public Class UnMensajeTests
     End Sub
 
     <Fact>
-    Public Sub J18_WriteUneConUnEspacioYUnMensajeVacioNoDaNada()
+    Public Sub WriteUneConUnEspacioYUnMensajeVacioNoDaNada()
         Using m As New UnMensaje()
             m.Write(String.Empty)
             Assert.False(m.HayAlgunMensaje)
@@ -50,7 +50,7 @@ Public Class UnMensajeTests
     End Sub
 
     <Fact>
-    Public Sub J18_ComponerMensajeErrorDaDondeFallaLaDescripcionYLosMensajesDelSistema()
+    Public Sub ComponerMensajeErrorDaDondeFallaLaDescripcionYLosMensajesDelSistema()
         Dim interna As New Exception("interna")
         Using m As New UnMensaje("se borra")
             m.ComponerMensajeError("modulo", "clase", "funcion", "mi descripcion", New InvalidOperationException("fallo", interna))

@@ -1,7 +1,7 @@
 Imports System.Globalization
 
 ''' <summary>
-''' Los trabajos de la ventana principal (J1 a J11), usados como los usa un usuario
+''' La ventana principal, usada como la usa un usuario
 ''' </summary>
 Public Class VentanaPrincipalTests
 
@@ -19,7 +19,7 @@ Public Class VentanaPrincipalTests
     End Sub
 
     <Fact>
-    Public Sub J1_AlArrancarMuestraLaFechaYHoraDeLasDosZonasYElCopyright()
+    Public Sub AlArrancarMuestraLaFechaYHoraDeLasDosZonasYElCopyright()
         Using f As FormMain = NuevoFormMain()
             Assert.Equal("Horas en el Mundo", f.Text)
             MuestraLaHoraDe(TimeZoneInfo.Local, f.TextBoxHoraSuperior, "yyyy-MM-dd  HH:mm:ss")
@@ -35,7 +35,7 @@ Public Class VentanaPrincipalTests
     End Sub
 
     <Fact>
-    Public Sub J2_ElegirLaZonaDeUnaFila_AceptarLaPone_CancelarLaDeja()
+    Public Sub ElegirLaZonaDeUnaFila_AceptarLaPone_CancelarLaDeja()
         Using f As FormMain = NuevoFormMain()
             AceptarZona("Asia/Tokyo")
             f.SuperiorToolStripMenuItem.PerformClick()
@@ -65,7 +65,7 @@ Public Class VentanaPrincipalTests
     End Sub
 
     <Fact>
-    Public Sub J2_UnaZonaQueNoEstaEnLaListaDejaLaSeleccion_YSinSeleccionNoHayZona()
+    Public Sub UnaZonaQueNoEstaEnLaListaDejaLaSeleccion_YSinSeleccionNoHayZona()
         Using d As New EligeZonaHorariaDialog
             d.ZonaHorariaSeleccionada = NuevaYork
             d.Show()
@@ -78,7 +78,7 @@ Public Class VentanaPrincipalTests
     End Sub
 
     <Fact>
-    Public Sub J3_ZonaLocalVuelveLasDosFilasALaZonaDelEquipo()
+    Public Sub ZonaLocalVuelveLasDosFilasALaZonaDelEquipo()
         Global.ZonasHorarias.My.MySettings.Default.Reset()
         Global.ZonasHorarias.My.MySettings.Default.FormMain_TimeZoneInfoSuperior = Tokio.ToSerializedString()
         Global.ZonasHorarias.My.MySettings.Default.FormMain_TimeZoneInfoInferior = NuevaYork.ToSerializedString()
@@ -96,7 +96,7 @@ Public Class VentanaPrincipalTests
     End Sub
 
     <Fact>
-    Public Sub J4_MostrarSoloLaHoraCambiaLasFilasAHoraYVuelveAFechaYHora()
+    Public Sub MostrarSoloLaHoraCambiaLasFilasAHoraYVuelveAFechaYHora()
         Using f As FormMain = NuevoFormMain()
             f.MostrarSoloLaHoraToolStripMenuItem.PerformClick()
             Assert.True(f.MostrarSoloLaHoraToolStripMenuItem.Checked)
@@ -111,7 +111,7 @@ Public Class VentanaPrincipalTests
     End Sub
 
     <Fact>
-    Public Sub J5_SiempreVisibleCambiaTopMostYLaMarcaJuntos()
+    Public Sub SiempreVisibleCambiaTopMostYLaMarcaJuntos()
         Using f As FormMain = NuevoFormMain()
             f.SiempreVisibleToolStripMenuItem.PerformClick()
             Assert.True(f.TopMost)
@@ -124,7 +124,7 @@ Public Class VentanaPrincipalTests
     End Sub
 
     <Fact>
-    Public Sub J6_ElColorElegidoEsElFondoDelFormularioYLaBarraDeEstadoQuedaControl()
+    Public Sub ElColorElegidoEsElFondoDelFormularioYLaBarraDeEstadoQuedaControl()
         Using f As FormMain = NuevoFormMain()
             ElegirColor(Color.FromArgb(255, 10, 20, 30))
             f.FonfoDelFormularioToolStripMenuItem.PerformClick()
@@ -135,7 +135,7 @@ Public Class VentanaPrincipalTests
     End Sub
 
     <Fact>
-    Public Sub J7_ColoresDeUnaFila_AceptarAplicaLaVistaPrevia_CancelarLosDeja()
+    Public Sub ColoresDeUnaFila_AceptarAplicaLaVistaPrevia_CancelarLosDeja()
         Using f As FormMain = NuevoFormMain()
             f.TextBoxHoraInferior.ForeColor = Color.Green
             Dim inicial As New List(Of Color)
@@ -171,7 +171,7 @@ Public Class VentanaPrincipalTests
     End Sub
 
     <Fact>
-    Public Sub J8_ValoresPorDefectoPoneControlWindowYWindowText()
+    Public Sub ValoresPorDefectoPoneControlWindowYWindowText()
         Using f As FormMain = NuevoFormMain()
             f.TextBoxHoraSuperior.BackColor = Color.Red
             f.TextBoxHoraInferior.ForeColor = Color.Red
@@ -187,7 +187,7 @@ Public Class VentanaPrincipalTests
     End Sub
 
     <Fact>
-    Public Sub J9_AlCerrarSeGuardaYElSiguienteArranqueLoRecupera()
+    Public Sub AlCerrarSeGuardaYElSiguienteArranqueLoRecupera()
         Using f As FormMain = NuevoFormMain()
             f.Bounds = New Rectangle(120, 90, 480, 200)
             f.SiempreVisibleToolStripMenuItem.PerformClick()
@@ -221,7 +221,7 @@ Public Class VentanaPrincipalTests
     End Sub
 
     <Fact>
-    Public Sub J10_MinimizarYOcultarVanALaBandeja_RestaurarYDobleClicLaDevuelven()
+    Public Sub MinimizarYOcultarVanALaBandeja_RestaurarYDobleClicLaDevuelven()
         Using f As FormMain = NuevoFormMain()
             f.MinimizarToolStripMenuItem.PerformClick()
             Assert.True(Esperar(Function() Not f.Visible))
@@ -244,7 +244,7 @@ Public Class VentanaPrincipalTests
     End Sub
 
     <Fact>
-    Public Sub J11_SalirGuardaQuitaElIconoYCierra()
+    Public Sub SalirGuardaQuitaElIconoYCierra()
         Dim f As FormMain = NuevoFormMain()
         f.SiempreVisibleToolStripMenuItem.PerformClick()
 
